@@ -4,15 +4,6 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' ANSI entry point. An empty return buffer with length 0 requests no reply text, and a
-    ''' callback of 0 requests no notify window.
-    ''' </summary>
-    Public Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, _
-                                 ByVal lpstrReturnString As String, _
-                                 ByVal uReturnLength As Int32, _
-                                 ByVal hwndCallback As Int32) As Int32
-
-    ''' <summary>
     ''' Silences alarm slot 4 (Timer5, file Alarm4, CheckBox4), then either keeps a recurring alarm
     ''' or empties the slot and its file.
     ''' </summary>
