@@ -361,6 +361,9 @@ Partial Public Class Form1
         Panel1.Visible = False
         ' Panel1 is hidden again once the alarm is saved.
         Me.KeyPreview = True
+        ' The hidden panel, not its Set Alarm button, keeps the focus: Mono leaves it on the hidden
+        ' button, and the space bar that snoozes would then press Set Alarm again.
+        Me.ActiveControl = Panel1
 
     End Sub
     ''' <summary>

@@ -19,6 +19,10 @@ Public Class ClockTests
         Return CStr(Date.Today)
     End Function
 
+    Private Function AlarmIcons() As PictureBox()
+        Return {form.aPicture, form.aPicture2, form.aPicture3, form.aPicture4, form.aPicture5}
+    End Function
+
     ' Job 1
     <Fact>
     Public Sub StartShowsMenusAndTicking12HourTime()
@@ -213,7 +217,7 @@ Public Class ClockTests
         WriteSlot(5, due, "ring", "", "", "", "y", "2", Today(), " 11:00:00 AM")
         form = Start()
         Pump(5)
-        Dim pictures = {form.aPicture, form.aPicture2, form.aPicture3, form.aPicture4, form.aPicture5}
+        Dim pictures = AlarmIcons()
         For Each picture In pictures
             Answer("Yes")
             Raise(picture, "OnClick", EventArgs.Empty)
@@ -231,24 +235,32 @@ Public Class ClockTests
         Assert.False(form.starLabel.Visible)
     End Sub
 
-    ' Jobs 9 and 10: one space press snoozes every ringing alarm by the chosen length.
+    ' Jobs 9 and 10: one press of the space bar snoozes every ringing alarm by the chosen length,
+    ' and leaves the alarm just set from the panel as it was.
     <Fact>
     Public Sub SpaceSnoozesEveryRingingAlarmByTheChosenLength()
-        Dim due = SecondsAhead(2)
-        For slot = 1 To 5
+        Dim due = SecondsAhead(3)
+        For slot = 1 To 4
             WriteSlot(slot, due, "ring", "tea", "", "", "", "", "", "")
         Next
         form = Start()
         form.MenuItem22.PerformClick()
+        form.MenuItem5.PerformClick()
+        form.calMonth.SetDate(Date.Today.AddDays(1))
+        form.memoTextBox.Text = "later"
+        form.aButton.Focus()
+        form.aButton.PerformClick()
         Pump(5)
-        Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Space))
-        For slot = 1 To 5
+        SendKeys.SendWait(" ")
+        Pump(0.2)
+        For slot = 1 To 4
             Dim lines = ReadSlot(slot)
             Assert.InRange((CDate(lines(0)) - DateTime.Now).TotalMinutes, 14.9, 15)
             Assert.Equal({"ring", "tea", "", "y"}, lines.Skip(1).Take(4))
         Next
+        Assert.Equal({"later", ""}, {ReadSlot(5)(2), ReadSlot(5)(4)})
         Assert.True(form.sPicture.Visible)
-        Assert.True(form.sPicture5.Visible)
+        Assert.True(form.sPicture4.Visible)
         Assert.False(form.starLabel3.Visible)
         Assert.False(form.atLabel.Visible)
     End Sub
@@ -276,7 +288,7 @@ Public Class ClockTests
         WriteSlot(5, due, "ring", "tea", "", "", "", "", "", "")
         form = Start()
         Pump(5)
-        Dim pictures = {form.aPicture, form.aPicture2, form.aPicture3, form.aPicture4, form.aPicture5}
+        Dim pictures = AlarmIcons()
         Dim boxes = {form.CheckBox1, form.CheckBox2, form.CheckBox3, form.CheckBox4, form.CheckBox5}
         For slot = 1 To 5
             If slot = 3 OrElse slot = 4 Then Answer("No")
@@ -300,7 +312,7 @@ Public Class ClockTests
             WriteSlot(slot, Today() & " " & slot & ":00:00 PM", "ring", "memo " & slot, "", "", "", "", "", "")
         Next
         form = Start()
-        Dim pictures = {form.aPicture, form.aPicture2, form.aPicture3, form.aPicture4, form.aPicture5}
+        Dim pictures = AlarmIcons()
         For slot = 1 To 5
             Raise(pictures(slot - 1), "OnMouseHover", EventArgs.Empty)
             Assert.Equal(Today() & " " & slot & ":00:00 PM", form.atLabel.Text)
@@ -458,8 +470,7 @@ Public Class ClockTests
     Public Sub EmptyOrShortFilesReadAsNoAlarmAndDefaultColours()
         File.WriteAllText(SlotFile(5), Today() & " 7:00:00 AM")
         form = Start()
-        Dim pictures = {form.aPicture, form.aPicture2, form.aPicture3, form.aPicture4}
-        Assert.DoesNotContain(pictures, Function(p) p.Visible)
+        Assert.DoesNotContain(AlarmIcons().Take(4), Function(p) p.Visible)
         Assert.True(form.CheckBox4.Enabled)
         Assert.True(form.aPicture5.Visible)
         Assert.False(form.sPicture5.Visible)
@@ -467,5 +478,29 @@ Public Class ClockTests
         Assert.Equal(Color.Black.ToArgb(), form.timeLabel.ForeColor.ToArgb())
         Assert.Equal(Color.LightGreen.ToArgb(), form.timeLabel.BackColor.ToArgb())
         Assert.Null(form.BackgroundImage)
+    End Sub
+
+    ' The nine-line file: what Set Alarm, snooze, Yes and No write is what the next start reads back.
+    <Fact>
+    Public Sub WhatTheClockWritesComesBackAtTheNextStart()
+        Dim due = SecondsAhead(2)
+        WriteSlot(2, due, "ring", "", "", "", "y", "1", Today(), " 7:00:00 AM")
+        WriteSlot(3, due, "ring", "", "", "", "y", "1", Today(), " 7:00:00 AM")
+        WriteSlot(5, due, "ring", "", "", "", "", "", "", "")
+        form = Start()
+        form.MenuItem5.PerformClick()
+        form.calMonth.SetDate(Date.Today.AddDays(1))
+        form.aButton.PerformClick()
+        Pump(5)
+        Answer("No")
+        Raise(form.aPicture2, "OnClick", EventArgs.Empty)
+        Answer("Yes")
+        Raise(form.aPicture3, "OnClick", EventArgs.Empty)
+        Raise(form, "OnKeyDown", New KeyEventArgs(Keys.Space))
+        Finish(form)
+        form = Start()
+        Assert.Equal({True, False, True, False, True}, AlarmIcons().Select(Function(p) p.Visible))
+        Assert.Equal({False, True, False, True, False}, {form.CheckBox1, form.CheckBox2, form.CheckBox3, form.CheckBox4, form.CheckBox5}.Select(Function(b) b.Enabled))
+        Assert.Equal({False, False, False, False, True}, {form.sPicture, form.sPicture2, form.sPicture3, form.sPicture4, form.sPicture5}.Select(Function(p) p.Visible))
     End Sub
 End Class
