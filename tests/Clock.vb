@@ -112,8 +112,8 @@ Public Module Clock
     End Function
 
     ''' <summary>Runs a program from the runner's folder and returns what it wrote to standard error.</summary>
-    Public Function RunApart(program As String, argument As String, seconds As Integer, ByRef output As String) As String
-        Dim info As New ProcessStartInfo("mono", program & " " & argument) With {
+    Public Function RunApart(program As String, seconds As Integer, ByRef output As String) As String
+        Dim info As New ProcessStartInfo("mono", program) With {
             .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True, .WorkingDirectory = Folder}
         Using child = Process.Start(info)
             Dim errors = child.StandardError.ReadToEndAsync()

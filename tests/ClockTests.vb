@@ -195,11 +195,11 @@ Public Class ClockTests
     ' .wav path and through MCI for any other.
     <Fact>
     Public Sub RingingAsksForTheSoundEveryTwoSeconds()
-        Dim due = SecondsAhead(2)
+        Dim due = SecondsAhead(4)
         WriteSlot(1, due, "/sounds/bell.mp3", "", "", "", "", "", "", "")
         WriteSlot(4, due, "/sounds/chime", "", "/sounds/chime.wav", "", "", "", "", "")
         Dim printed As String = Nothing
-        Dim errors = RunApart("Try.exe", "", 8, printed)
+        Dim errors = RunApart("Try.exe", 11, printed)
         Assert.InRange(Regex.Matches(errors, "mciSendString PLAY /sounds/bell.mp3").Count, 2, 4)
         Assert.InRange(Regex.Matches(errors, "PlaySound /sounds/chime").Count, 2, 4)
     End Sub
@@ -428,7 +428,7 @@ Public Class ClockTests
     Public Sub ExitSavesTheLookAndEndsTheProgram()
         File.WriteAllLines(LookFile, {"", CStr(Color.Red.ToArgb()), CStr(Color.Navy.ToArgb()), CStr(Color.Navy.ToArgb())})
         Dim printed As String = Nothing
-        RunApart("Try.Tests.exe", "", 20, printed)
+        RunApart("Try.Tests.exe", 20, printed)
         Assert.Equal("", printed)
         Assert.Equal({"", CStr(Color.Red.ToArgb()), CStr(Color.Navy.ToArgb()), CStr(Color.Navy.ToArgb())}, File.ReadAllLines(LookFile))
     End Sub
