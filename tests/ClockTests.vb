@@ -23,6 +23,19 @@ Public Class ClockTests
         Return {form.aPicture, form.aPicture2, form.aPicture3, form.aPicture4, form.aPicture5}
     End Function
 
+    Private Function SlotBoxes() As CheckBox()
+        Return {form.CheckBox1, form.CheckBox2, form.CheckBox3, form.CheckBox4, form.CheckBox5}
+    End Function
+
+    ''' <summary>A small bitmap, for the background image jobs.</summary>
+    Private Function BackgroundPicture() As String
+        Dim picture = Path.Combine(Path.GetTempPath(), "clock-background.bmp")
+        Using image As New Bitmap(40, 30)
+            image.Save(picture, ImageFormat.Bmp)
+        End Using
+        Return picture
+    End Function
+
     ' Job 1
     <Fact>
     Public Sub StartShowsMenusAndTicking12HourTime()
@@ -40,10 +53,7 @@ Public Class ClockTests
     ' Job 2
     <Fact>
     Public Sub SavedAlarmsAndLookComeBackAtStart()
-        Dim picture = Path.Combine(Path.GetTempPath(), "clock-background.bmp")
-        Using image As New Bitmap(40, 30)
-            image.Save(picture, ImageFormat.Bmp)
-        End Using
+        Dim picture = BackgroundPicture()
         WriteSlot(1, Today() & " 7:05:00 AM", "ring", "tea", "", "y", "", "", "", "")
         WriteSlot(3, Today() & " 9:00:00 PM", "ring", "", "", "", "", "", "", "")
         File.WriteAllLines(LookFile, {picture, CStr(Color.Red.ToArgb()), CStr(Color.Blue.ToArgb()), CStr(Color.Blue.ToArgb())})
@@ -168,7 +178,7 @@ Public Class ClockTests
     Public Sub TickingOneSlotUnticksTheOthers()
         form = Start()
         form.MenuItem5.PerformClick()
-        Dim boxes = {form.CheckBox1, form.CheckBox2, form.CheckBox3, form.CheckBox4, form.CheckBox5}
+        Dim boxes = SlotBoxes()
         For Each ticked In boxes.Reverse()
             ticked.Checked = True
             Assert.Equal({ticked}, boxes.Where(Function(b) b.Checked))
@@ -289,7 +299,7 @@ Public Class ClockTests
         form = Start()
         Pump(5)
         Dim pictures = AlarmIcons()
-        Dim boxes = {form.CheckBox1, form.CheckBox2, form.CheckBox3, form.CheckBox4, form.CheckBox5}
+        Dim boxes = SlotBoxes()
         For slot = 1 To 5
             If slot = 3 OrElse slot = 4 Then Answer("No")
             Raise(pictures(slot - 1), "OnClick", EventArgs.Empty)
@@ -345,10 +355,7 @@ Public Class ClockTests
     ' Job 14
     <Fact>
     Public Sub BackgroundImageIsStretchedAndRemoved()
-        Dim picture = Path.Combine(Path.GetTempPath(), "clock-background.bmp")
-        Using image As New Bitmap(40, 30)
-            image.Save(picture, ImageFormat.Bmp)
-        End Using
+        Dim picture = BackgroundPicture()
         form = Start()
         AnswerFile(picture)
         form.MenuItem11.PerformClick()
@@ -500,7 +507,7 @@ Public Class ClockTests
         Finish(form)
         form = Start()
         Assert.Equal({True, False, True, False, True}, AlarmIcons().Select(Function(p) p.Visible))
-        Assert.Equal({False, True, False, True, False}, {form.CheckBox1, form.CheckBox2, form.CheckBox3, form.CheckBox4, form.CheckBox5}.Select(Function(b) b.Enabled))
+        Assert.Equal({False, True, False, True, False}, SlotBoxes().Select(Function(b) b.Enabled))
         Assert.Equal({False, False, False, False, True}, {form.sPicture, form.sPicture2, form.sPicture3, form.sPicture4, form.sPicture5}.Select(Function(p) p.Visible))
     End Sub
 End Class
