@@ -22,7 +22,9 @@ Partial Public Class Form1
         Catch
             MessageBox.Show("Could not open the settings files. ")
         Finally
-            If myFileStream.CanRead Then
+            ' A file that could not be opened leaves its stream and the ones after it Nothing; those
+            ' slots are skipped.
+            If myFileStream IsNot Nothing AndAlso myFileStream.CanRead Then
                 Dim myStreamReader As StreamReader = New StreamReader(myFileStream)
 
                 ' ReadLine returns Nothing past the end of an empty file, and VB treats Nothing =
@@ -64,9 +66,9 @@ Partial Public Class Form1
                     sPicture.Visible = False
                 End If
 
-                ' An empty eighth line leaves tim as it was. Otherwise CDate parses it with the
-                ' current culture and throws on text it cannot read.
-                If tim_in = "" Then
+                ' An empty eighth line, or one CDate cannot read with the current culture, leaves
+                ' tim as it was.
+                If Not IsDate(tim_in) Then
                     tim = tim
                 Else
                     tim = CDate(tim_in)
@@ -75,7 +77,7 @@ Partial Public Class Form1
                 myStreamReader.Close()
             End If
 
-            If myFileStream2.CanRead Then
+            If myFileStream2 IsNot Nothing AndAlso myFileStream2.CanRead Then
                 Dim myStreamReader As StreamReader = New StreamReader(myFileStream2)
 
                 Dim ala2_in As String = myStreamReader.ReadLine()
@@ -111,7 +113,7 @@ Partial Public Class Form1
                     sPicture2.Visible = False
                 End If
 
-                If tim3_in = "" Then
+                If Not IsDate(tim3_in) Then
                     tim3 = tim3
                 Else
                     tim3 = CDate(tim3_in)
@@ -122,7 +124,7 @@ Partial Public Class Form1
 
             ' The appearance file holds four lines: background image path, clock fore colour,
             ' clock back colour, atLabel back colour.
-            If myFileStream3.CanRead Then
+            If myFileStream3 IsNot Nothing AndAlso myFileStream3.CanRead Then
                 Dim myStreamReader As StreamReader = New StreamReader(myFileStream3)
 
                 Dim fa_in As String = myStreamReader.ReadLine()
@@ -161,7 +163,7 @@ Partial Public Class Form1
                 myStreamReader.Close()
             End If
 
-            If myFileStream6.CanRead Then
+            If myFileStream6 IsNot Nothing AndAlso myFileStream6.CanRead Then
                 Dim myStreamReader As StreamReader = New StreamReader(myFileStream6)
 
                 Dim ala3_in As String = myStreamReader.ReadLine()
@@ -197,7 +199,7 @@ Partial Public Class Form1
                     sPicture3.Visible = False
                 End If
 
-                If tim5_in = "" Then
+                If Not IsDate(tim5_in) Then
                     tim5 = tim5
                 Else
                     tim5 = CDate(tim5_in)
@@ -207,7 +209,7 @@ Partial Public Class Form1
             End If
 
             'Read the file using the StreamReader class
-            If myFileStream4.CanRead Then
+            If myFileStream4 IsNot Nothing AndAlso myFileStream4.CanRead Then
                 Dim myStreamReader As StreamReader = New StreamReader(myFileStream4)
 
                 Dim ala4_in As String = myStreamReader.ReadLine()
@@ -243,7 +245,7 @@ Partial Public Class Form1
                     sPicture4.Visible = False
                 End If
 
-                If tim7_in = "" Then
+                If Not IsDate(tim7_in) Then
                     tim7 = tim7
                 Else
                     tim7 = CDate(tim7_in)
@@ -253,7 +255,7 @@ Partial Public Class Form1
             End If
 
             'Read the file using the StreamReader class
-            If myFileStream5.CanRead Then
+            If myFileStream5 IsNot Nothing AndAlso myFileStream5.CanRead Then
                 Dim myStreamReader As StreamReader = New StreamReader(myFileStream5)
 
                 Dim ala5_in As String = myStreamReader.ReadLine()
@@ -289,7 +291,7 @@ Partial Public Class Form1
                     sPicture5.Visible = False
                 End If
 
-                If tim9_in = "" Then
+                If Not IsDate(tim9_in) Then
                     tim9 = tim9
                 Else
                     tim9 = CDate(tim9_in)
@@ -297,12 +299,12 @@ Partial Public Class Form1
 
                 myStreamReader.Close()
             End If
-            myFileStream.Close()
-            myFileStream2.Close()
-            myFileStream3.Close()
-            myFileStream6.Close()
-            myFileStream4.Close()
-            myFileStream5.Close()
+            If myFileStream IsNot Nothing Then myFileStream.Close()
+            If myFileStream2 IsNot Nothing Then myFileStream2.Close()
+            If myFileStream3 IsNot Nothing Then myFileStream3.Close()
+            If myFileStream6 IsNot Nothing Then myFileStream6.Close()
+            If myFileStream4 IsNot Nothing Then myFileStream4.Close()
+            If myFileStream5 IsNot Nothing Then myFileStream5.Close()
         End Try
         ' ext is the snooze length in minutes that kepre adds to the current time.
         ext = 5
@@ -331,7 +333,7 @@ Partial Public Class Form1
         ' when a button or checkbox has focus.
         KeyPreview = True
 
-        ' One tick per second. Alarms are matched against the clock text to the second.
+        ' One tick per second. Each tick rings the alarms whose second has come since the last.
         Timer1.Interval = 1000
         Timer1.Enabled = True
 
@@ -412,15 +414,15 @@ Partial Public Class Form1
     Public Sub kepre(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Space And Timer2.Enabled Then
             ' Going through Date and then the String field gives the same text format that
-            ' Timer1_Tick writes into timeLabel. The alarm only fires again if the two strings
-            ' match. Example: a press at 7:00:00 with ext = 5 stores the text for 7:05:00.
+            ' Timer1_Tick writes into timeLabel. Example: a press at 7:00:00 with ext = 5 stores
+            ' the text for 7:05:00.
             tot = CDate(DateTime.Now.AddMinutes(ext))
             ala = tot
             snooze = "y"
 
             ' FileShare.None holds the file exclusively while the nine lines are written back in
             ' the order Form1_Load reads them.
-            Dim my As New FileStream(Alarm, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim my As New FileStream(Alarm, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim fileWriter As New StreamWriter(my)
 
             fileWriter.WriteLine(ala)
@@ -463,7 +465,7 @@ Partial Public Class Form1
             ala2 = tot
             snooze2 = "y"
 
-            Dim my As New FileStream(Alarm2, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim my As New FileStream(Alarm2, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim fileWriter As New StreamWriter(my)
 
             fileWriter.WriteLine(ala2)
@@ -498,7 +500,7 @@ Partial Public Class Form1
             ala3 = tot
             snooze3 = "y"
 
-            Dim my As New FileStream(Alarm3, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim my As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim fileWriter As New StreamWriter(my)
 
             fileWriter.WriteLine(ala3)
@@ -533,7 +535,7 @@ Partial Public Class Form1
             ala4 = tot
             snooze4 = "y"
 
-            Dim my As New FileStream(Alarm4, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim my As New FileStream(Alarm4, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim fileWriter As New StreamWriter(my)
 
             fileWriter.WriteLine(ala4)
@@ -568,7 +570,7 @@ Partial Public Class Form1
             ala5 = tot
             snooze5 = "y"
 
-            Dim my As New FileStream(Alarm5, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim my As New FileStream(Alarm5, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim fileWriter As New StreamWriter(my)
 
             fileWriter.WriteLine(ala5)
@@ -606,14 +608,13 @@ Partial Public Class Form1
     ''' </summary>
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' With Option Strict Off this assigns DateTime.Now's default string for the current
-        ' culture. Alarm times must be stored in that exact format or the comparisons below never
-        ' match.
+        ' culture. Alarm times must be stored in a form CDate reads back in that culture.
         timeLabel.Text = DateTime.Now
         ' NotifyIcon.Text is limited to 63 characters in .NET Framework, and longer text throws.
-        Me.NotifyIcon1.Text = DateTime.Now.DayOfWeek & ", " & DateTime.Now
-        ' This compares text, not dates, so the match only happens on the one tick whose text is
-        ' exactly equal.
-        If ala = timeLabel.Text Then
+        Me.NotifyIcon1.Text = DateTime.Now.DayOfWeek.ToString & ", " & DateTime.Now
+        ' A tick can come late and skip a second, so Due rings an alarm on the first tick at or
+        ' after its time.
+        If Due(ala) Then
             ' The running ring timer is what kepre checks to decide whether Space should snooze
             ' this alarm.
             Timer2.Interval = 2000
@@ -629,7 +630,7 @@ Partial Public Class Form1
 
         End If
 
-        If ala2 = timeLabel.Text Then
+        If Due(ala2) Then
             Timer3.Interval = 2000
             Timer3.Enabled = True
             Me.Show()
@@ -640,7 +641,7 @@ Partial Public Class Form1
             End If
         End If
 
-        If ala3 = timeLabel.Text Then
+        If Due(ala3) Then
             Timer4.Interval = 2000
             Timer4.Enabled = True
             Me.Show()
@@ -651,7 +652,7 @@ Partial Public Class Form1
             End If
         End If
 
-        If ala4 = timeLabel.Text Then
+        If Due(ala4) Then
             Timer5.Interval = 2000
             Timer5.Enabled = True
             Me.Show()
@@ -662,7 +663,7 @@ Partial Public Class Form1
             End If
         End If
 
-        If ala5 = timeLabel.Text Then
+        If Due(ala5) Then
             Timer6.Interval = 2000
             Timer6.Enabled = True
             Me.Show()
@@ -678,6 +679,15 @@ Partial Public Class Form1
         If Me.WindowState = FormWindowState.Minimized Then
             Me.Visible = False
         End If
+        lastTick = CDate(timeLabel.Text)
     End Sub
+
+    ''' <summary>
+    ''' True when the alarm text is a time after the last tick's second and no later than this
+    ''' tick's, so each alarm rings once. Empty or unreadable text is never due.
+    ''' </summary>
+    Private Function Due(ByVal alarmText As String) As Boolean
+        Return IsDate(alarmText) AndAlso CDate(alarmText) > lastTick AndAlso CDate(alarmText) <= CDate(timeLabel.Text)
+    End Function
 
 End Class

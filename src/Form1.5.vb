@@ -80,7 +80,7 @@ Partial Public Class Form1
             snooze = ""
 
 
-            Dim afs As New FileStream(Alarm, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim afs As New FileStream(Alarm, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim aws As New StreamWriter(afs)
 
             ' Each slot file holds nine lines in this fixed order. aPicture_Click writes the same
@@ -148,7 +148,7 @@ Partial Public Class Form1
             memo2 = memoTextBox.Text
             snooze2 = ""
 
-            Dim afs As New FileStream(Alarm2, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim afs As New FileStream(Alarm2, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim aws As New StreamWriter(afs)
 
             aws.WriteLine(ala2)
@@ -210,7 +210,7 @@ Partial Public Class Form1
             memo3 = memoTextBox.Text
             snooze3 = ""
 
-            Dim afs As New FileStream(Alarm3, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim afs As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim aws As New StreamWriter(afs)
 
             aws.WriteLine(ala3)
@@ -272,7 +272,7 @@ Partial Public Class Form1
             memo4 = memoTextBox.Text
             snooze4 = ""
 
-            Dim afs As New FileStream(Alarm4, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim afs As New FileStream(Alarm4, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim aws As New StreamWriter(afs)
 
             aws.WriteLine(ala4)
@@ -334,7 +334,7 @@ Partial Public Class Form1
             memo5 = memoTextBox.Text
             snooze5 = ""
 
-            Dim afs As New FileStream(Alarm5, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim afs As New FileStream(Alarm5, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim aws As New StreamWriter(afs)
 
             aws.WriteLine(ala5)
@@ -481,7 +481,7 @@ Partial Public Class Form1
         ' run the usual close handling.
         Me.NotifyIcon1.Visible = False
 
-        Dim bg As New FileStream(bgp, FileMode.OpenOrCreate, FileAccess.Write, FileShare.None)
+        Dim bg As New FileStream(bgp, FileMode.Create, FileAccess.Write, FileShare.None)
         Dim bgw As New StreamWriter(bg)
 
 
@@ -546,7 +546,7 @@ Partial Public Class Form1
                 atLabel.Visible = False
                 memoLabel.Visible = False
 
-                Dim afs As New FileStream(Alarm, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim afs As New FileStream(Alarm, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim aws As New StreamWriter(afs)
 
 
@@ -588,7 +588,7 @@ Partial Public Class Form1
                 memoLabel.Visible = False
                 starLabel.Visible = False
 
-                Dim afs As New FileStream(Alarm, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim afs As New FileStream(Alarm, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim aws As New StreamWriter(afs)
 
 
@@ -633,7 +633,7 @@ Partial Public Class Form1
             memoLabel.Visible = False
             starLabel.Visible = False
 
-            Dim afs As New FileStream(Alarm, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim afs As New FileStream(Alarm, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim aws As New StreamWriter(afs)
 
 

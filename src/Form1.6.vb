@@ -105,7 +105,7 @@ Partial Public Class Form1
                 atLabel.Visible = False
                 memoLabel.Visible = False
 
-                Dim stream2 As New FileStream(Alarm2, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim stream2 As New FileStream(Alarm2, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim writer2 As New StreamWriter(stream2)
 
                 ' Every write of Alarm2 uses these nine lines in this order: time text, sound,
@@ -149,7 +149,7 @@ Partial Public Class Form1
                 starLabel2.Visible = False
 
 
-                Dim stream2 As New FileStream(Alarm2, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim stream2 As New FileStream(Alarm2, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim writer2 As New StreamWriter(stream2)
 
                 writer2.WriteLine(ala2)
@@ -190,7 +190,7 @@ Partial Public Class Form1
             starLabel2.Visible = False
 
 
-            Dim stream2 As New FileStream(Alarm2, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim stream2 As New FileStream(Alarm2, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim writer2 As New StreamWriter(stream2)
 
             writer2.WriteLine(ala2)
@@ -389,7 +389,7 @@ Partial Public Class Form1
         ' Hiding the tray icon first stops it staying in the notification area after the form has
         ' gone.
         NotifyIcon1.Visible = False
-        Dim stream As New FileStream(bgp, FileMode.OpenOrCreate, FileAccess.Write, FileShare.None)
+        Dim stream As New FileStream(bgp, FileMode.Create, FileAccess.Write, FileShare.None)
         Dim writer As New StreamWriter(stream)
 
         ' ToArgb packs alpha, red, green and blue into one signed Int32; opaque white is stored as
@@ -655,7 +655,7 @@ Partial Public Class Form1
                 atLabel.Visible = False
                 memoLabel.Visible = False
 
-                Dim stream2 As New FileStream(Alarm3, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim stream2 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim writer2 As New StreamWriter(stream2)
 
                 writer2.WriteLine(ala3)
@@ -691,7 +691,7 @@ Partial Public Class Form1
                 memoLabel.Visible = False
                 starLabel3.Visible = False
 
-                Dim stream2 As New FileStream(Alarm3, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim stream2 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim writer2 As New StreamWriter(stream2)
 
                 writer2.WriteLine(ala3)
@@ -731,7 +731,7 @@ Partial Public Class Form1
             memoLabel.Visible = False
             starLabel3.Visible = False
 
-            Dim stream2 As New FileStream(Alarm3, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim stream2 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim writer2 As New StreamWriter(stream2)
 
             writer2.WriteLine(ala3)

@@ -57,7 +57,7 @@ Partial Public Class Form1
                 ' this order, so change them together. dy4 is not among the saved lines.
                 ' FileShare.None asks for exclusive access, and opening fails with an IOException
                 ' if the file is already open elsewhere.
-                Dim outFile4 As New FileStream(Alarm4, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim outFile4 As New FileStream(Alarm4, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim st4w5 As New StreamWriter(outFile4)
                 st4w5.WriteLine(ala4)
                 st4w5.WriteLine(sou4)
@@ -94,7 +94,7 @@ Partial Public Class Form1
                 atLabel.Visible = False
                 memoLabel.Visible = False
                 starLabel4.Visible = False
-                Dim outFileACp4 As New FileStream(Alarm4, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim outFileACp4 As New FileStream(Alarm4, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim st4w1 As New StreamWriter(outFileACp4)
                 st4w1.WriteLine(ala4)
                 st4w1.WriteLine(sou4)
@@ -134,7 +134,7 @@ Partial Public Class Form1
             atLabel.Visible = False
             memoLabel.Visible = False
             starLabel4.Visible = False
-            Dim outFileAC4 As New FileStream(Alarm4, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim outFileAC4 As New FileStream(Alarm4, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim st4w2 As New StreamWriter(outFileAC4)
             st4w2.WriteLine(ala4)
             st4w2.WriteLine(sou4)
@@ -193,7 +193,7 @@ Partial Public Class Form1
                 memoLabel.Visible = False
 
                 ' Same nine-line layout as slot 4, in the same order; dy5 is not saved.
-                Dim outFile4 As New FileStream(Alarm5, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim outFile4 As New FileStream(Alarm5, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim st4w5 As New StreamWriter(outFile4)
                 st4w5.WriteLine(ala5)
                 st4w5.WriteLine(sou5)
@@ -226,7 +226,7 @@ Partial Public Class Form1
                 atLabel.Visible = False
                 memoLabel.Visible = False
                 starLabel5.Visible = False
-                Dim outFileAC5 As New FileStream(Alarm5, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+                Dim outFileAC5 As New FileStream(Alarm5, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
                 Dim st5w1 As New StreamWriter(outFileAC5)
                 st5w1.WriteLine(ala5)
                 st5w1.WriteLine(sou5)
@@ -265,7 +265,7 @@ Partial Public Class Form1
             atLabel.Visible = False
             memoLabel.Visible = False
             starLabel5.Visible = False
-            Dim outFileAC5 As New FileStream(Alarm5, FileMode.OpenOrCreate, FileAccess.ReadWrite, FileShare.None)
+            Dim outFileAC5 As New FileStream(Alarm5, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
             Dim st5w2 As New StreamWriter(outFileAC5)
             st5w2.WriteLine(ala5)
             st5w2.WriteLine(sou5)

@@ -134,6 +134,8 @@ Partial Public Class Form1
     Dim tim8 As String
     Dim tim9 As Date
     Dim tim10 As String
+    ''' <summary>The second shown by the last clock tick; alarms up to it have had their turn.</summary>
+    Dim lastTick As Date = DateTime.Now
     Dim hh As String
     Dim mm As String
     Dim ss As String

@@ -73,6 +73,21 @@ Public Class ClockTests
         Assert.Equal(New Size(312, 456), form.BackgroundImage.Size)
     End Sub
 
+    ' Job 2, a settings file that cannot be opened: the clock says so and starts with the files read
+    ' before it.
+    <Fact>
+    Public Sub AFileThatCannotBeOpenedIsToldAndTheClockStillStarts()
+        WriteSlot(1, Today() & " 7:05:00 AM", "ring", "", "", "", "", "", "", "")
+        Using held As New FileStream(SlotFile(3), FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+            Answer("OK")
+            form = Start()
+        End Using
+        Assert.True(form.aPicture.Visible)
+        Dim first = form.timeLabel.Text
+        Pump(1.1)
+        Assert.NotEqual(first, form.timeLabel.Text)
+    End Sub
+
     ' Job 3
     <Fact>
     Public Sub SetAlarmMenuShowsPanelOnNextFreeSlot()
@@ -201,6 +216,18 @@ Public Class ClockTests
         Assert.True(form.starLabel2.Visible)
     End Sub
 
+    ' Job 8, a late tick: the alarm rings on the first tick after the second it skipped.
+    <Fact>
+    Public Sub ALateTickStillRingsTheSkippedSecond()
+        WriteSlot(1, SecondsAhead(2), "ring", "", "", "", "", "", "", "")
+        form = Start()
+        form.Timer1.Enabled = False
+        Pump(3)
+        form.Timer1.Enabled = True
+        Pump(1.3)
+        Assert.True(form.Timer2.Enabled)
+    End Sub
+
     ' Job 8, started as the README says: the ring is asked for every 2 s, through PlaySound for a
     ' .wav path and through MCI for any other.
     <Fact>
@@ -224,7 +251,8 @@ Public Class ClockTests
         WriteSlot(2, due, "ring", "", "", "", "y", "2", Today(), " 8:00:00 AM")
         WriteSlot(3, due, "ring", "", "", "", "y", "3", Today(), " 9:00:00 AM")
         WriteSlot(4, due, "ring", "", "", "", "y", "1", CStr(tomorrow), " 10:00:00 AM")
-        WriteSlot(5, due, "ring", "", "", "", "y", "2", Today(), " 11:00:00 AM")
+        ' Slot 5's file still ends with a line left from a longer save, which the rewrite drops.
+        WriteSlot(5, due, "ring", "", "", "", "y", "2", Today(), " 11:00:00 AM", due)
         form = Start()
         Pump(5)
         Dim pictures = AlarmIcons()
@@ -240,6 +268,7 @@ Public Class ClockTests
             Assert.Equal(CStr(nextDates(slot - 1)) & times(slot - 1), lines(0))
             Assert.Equal(nextDates(slot - 1), CDate(lines(7)))
             Assert.Equal("y", lines(5))
+            Assert.Equal(9, lines.Length)
         Next
         Assert.False(form.CheckBox1.Enabled)
         Assert.False(form.starLabel.Visible)
@@ -308,6 +337,7 @@ Public Class ClockTests
             Dim lines = ReadSlot(slot)
             Assert.Equal({"", "", "", "", "", "", ""}, lines.Take(7))
             Assert.Equal(Date.MinValue, CDate(lines(7)))
+            Assert.Equal(9, lines.Length)
         Next
         Assert.False(form.starLabel.Visible)
         Assert.False(form.memoLabel.Visible)
