@@ -11,8 +11,8 @@ Partial Public Class Form1
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             ' Each alarm file holds nine lines in a fixed order: alarm time, sound, memo, lpath,
-            ' snooze flag, reac, opt, tim, tim2. kepre writes them in the same order, so both
-            ' sides must change together.
+            ' snooze flag, reac, opt, tim, tim2. Form1_KeyDown writes them in the same order, so
+            ' both sides must change together.
             myFileStream = New FileStream(Alarm, FileMode.OpenOrCreate, FileAccess.Read, FileShare.ReadWrite)
             myFileStream2 = New FileStream(Alarm2, FileMode.OpenOrCreate, FileAccess.Read, FileShare.ReadWrite)
             myFileStream3 = New FileStream(bgp, FileMode.OpenOrCreate, FileAccess.Read, FileShare.ReadWrite)
@@ -306,7 +306,7 @@ Partial Public Class Form1
             If myFileStream4 IsNot Nothing Then myFileStream4.Close()
             If myFileStream5 IsNot Nothing Then myFileStream5.Close()
         End Try
-        ' ext is the snooze length in minutes that kepre adds to the current time.
+        ' ext is the snooze length in minutes that Form1_KeyDown adds to the current time.
         ext = 5
         Me.MenuItem20.Checked = True
 
@@ -329,8 +329,8 @@ Partial Public Class Form1
         ' Matches the height the background bitmap is scaled to.
         Me.Height = 456
 
-        ' Lets the form see KeyDown before its child controls, so the space bar reaches kepre even
-        ' when a button or checkbox has focus.
+        ' Lets the form see KeyDown before its child controls, so the space bar reaches
+        ' Form1_KeyDown even when a button or checkbox has focus.
         KeyPreview = True
 
         ' One tick per second. Each tick rings the alarms whose second has come since the last.
@@ -411,7 +411,7 @@ Partial Public Class Form1
     ''' Space snoozes each alarm whose ring timer (Timer2 to Timer6) is running. The checks are
     ''' separate Ifs, so one press snoozes every alarm ringing at that moment.
     ''' </summary>
-    Public Sub kepre(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Public Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Space And Timer2.Enabled Then
             ' Going through Date and then the String field gives the same text format that
             ' Timer1_Tick writes into timeLabel. Example: a press at 7:00:00 with ext = 5 stores
@@ -615,8 +615,8 @@ Partial Public Class Form1
         ' A tick can come late and skip a second, so Due rings an alarm on the first tick at or
         ' after its time.
         If Due(ala) Then
-            ' The running ring timer is what kepre checks to decide whether Space should snooze
-            ' this alarm.
+            ' The running ring timer is what Form1_KeyDown checks to decide whether Space should
+            ' snooze this alarm.
             Timer2.Interval = 2000
             Timer2.Enabled = True
             Me.Show()

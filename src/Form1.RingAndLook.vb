@@ -9,7 +9,7 @@ Partial Public Class Form1
     ''' atLabel and memoLabel are shared by all five alarms; each hover fills them with its own
     ''' alarm's text.
     ''' </summary>
-    Private Sub aLa_Sho(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture.MouseHover
+    Private Sub aPicture_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture.MouseHover
         atLabel.Text = ala
         memoLabel.Text = memo
         atLabel.Visible = True
@@ -17,7 +17,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub aLa_hid(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture.MouseLeave
+    Private Sub aPicture_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture.MouseLeave
         atLabel.Visible = False
         memoLabel.Visible = False
 
@@ -212,7 +212,7 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub aL_Sho(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture2.MouseHover
+    Private Sub aPicture2_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture2.MouseHover
         atLabel.Text = ala2
         memoLabel.Text = memo2
         atLabel.Visible = True
@@ -220,7 +220,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub aL_hid(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture2.MouseLeave
+    Private Sub aPicture2_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture2.MouseLeave
         atLabel.Visible = False
         memoLabel.Visible = False
 

@@ -288,33 +288,33 @@ Partial Public Class Form1
     ''' atLabel and memoLabel are shared by all three alarm pictures. Each hover overwrites their
     ''' text with that slot's values, and MouseLeave only hides them.
     ''' </summary>
-    Private Sub a3_Sho(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture3.MouseHover
+    Private Sub aPicture3_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture3.MouseHover
         Me.atLabel.Text = ala3
         Me.memoLabel.Text = memo3
         atLabel.Visible = True
         memoLabel.Visible = True
     End Sub
-    Private Sub a3_hid(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture3.MouseLeave
+    Private Sub aPicture3_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture3.MouseLeave
         atLabel.Visible = False
         memoLabel.Visible = False
     End Sub
-    Private Sub a4_Sho(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture4.MouseHover
+    Private Sub aPicture4_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture4.MouseHover
         Me.atLabel.Text = ala4
         Me.memoLabel.Text = memo4
         atLabel.Visible = True
         memoLabel.Visible = True
     End Sub
-    Private Sub a4_hid(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture4.MouseLeave
+    Private Sub aPicture4_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture4.MouseLeave
         atLabel.Visible = False
         memoLabel.Visible = False
     End Sub
-    Private Sub a5_Sho(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture5.MouseHover
+    Private Sub aPicture5_MouseHover(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture5.MouseHover
         Me.atLabel.Text = ala5
         Me.memoLabel.Text = memo5
         atLabel.Visible = True
         memoLabel.Visible = True
     End Sub
-    Private Sub a5_hid(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture5.MouseLeave
+    Private Sub aPicture5_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture5.MouseLeave
         atLabel.Visible = False
         memoLabel.Visible = False
     End Sub
