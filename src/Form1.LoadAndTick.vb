@@ -413,10 +413,10 @@ Partial Public Class Form1
     ''' </summary>
     Public Sub Form1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Space And Timer2.Enabled Then
-            ' Going through Date and then the String field gives the same text format that
+            ' Storing the Date in the String field gives the same text format that
             ' Timer1_Tick writes into timeLabel. Example: a press at 7:00:00 with ext = 5 stores
             ' the text for 7:05:00.
-            tot = CDate(DateTime.Now.AddMinutes(ext))
+            tot = DateTime.Now.AddMinutes(ext)
             ala = tot
             snooze = "y"
 
@@ -440,13 +440,9 @@ Partial Public Class Form1
             fileWriter.Close()
             my.Close()
 
-            Dim command As String
-            Dim retrunstr As String = String.Empty
-            Dim i As Integer
             ' sou is used as the MCI device name. It has to be the same name the sound was played
             ' under for STOP to reach it.
-            command = "STOP " & sou
-            i = mciSendString(command, retrunstr, 0, 0)
+            mciSendString("STOP " & sou, String.Empty, 0, 0)
 
             ' Turning the ring timer off is what marks alarm 1 as no longer ringing. Both this
             ' handler and the alarm check rely on that.
@@ -461,7 +457,7 @@ Partial Public Class Form1
         End If
 
         If e.KeyCode = Keys.Space And Timer3.Enabled Then
-            tot = CDate(DateTime.Now.AddMinutes(ext))
+            tot = DateTime.Now.AddMinutes(ext)
             ala2 = tot
             snooze2 = "y"
 
@@ -481,11 +477,7 @@ Partial Public Class Form1
             fileWriter.Close()
             my.Close()
 
-            Dim command As String
-            Dim retrunstr As String = String.Empty
-            Dim i As Integer
-            command = "STOP " & sou2
-            i = mciSendString(command, retrunstr, 0, 0)
+            mciSendString("STOP " & sou2, String.Empty, 0, 0)
 
             Timer3.Enabled = False
             Me.atLabel.Visible = False
@@ -496,7 +488,7 @@ Partial Public Class Form1
         End If
 
         If e.KeyCode = Keys.Space And Timer4.Enabled Then
-            tot = CDate(DateTime.Now.AddMinutes(ext))
+            tot = DateTime.Now.AddMinutes(ext)
             ala3 = tot
             snooze3 = "y"
 
@@ -516,11 +508,7 @@ Partial Public Class Form1
             fileWriter.Close()
             my.Close()
 
-            Dim command As String
-            Dim retrunstr As String = String.Empty
-            Dim i As Integer
-            command = "STOP " & sou3
-            i = mciSendString(command, retrunstr, 0, 0)
+            mciSendString("STOP " & sou3, String.Empty, 0, 0)
 
             Timer4.Enabled = False
             Me.atLabel.Visible = False
@@ -531,7 +519,7 @@ Partial Public Class Form1
         End If
 
         If e.KeyCode = Keys.Space And Timer5.Enabled Then
-            tot = CDate(DateTime.Now.AddMinutes(ext))
+            tot = DateTime.Now.AddMinutes(ext)
             ala4 = tot
             snooze4 = "y"
 
@@ -551,11 +539,7 @@ Partial Public Class Form1
             fileWriter.Close()
             my.Close()
 
-            Dim command As String
-            Dim retrunstr As String = String.Empty
-            Dim i As Integer
-            command = "STOP " & sou4
-            i = mciSendString(command, retrunstr, 0, 0)
+            mciSendString("STOP " & sou4, String.Empty, 0, 0)
 
             Timer5.Enabled = False
             Me.atLabel.Visible = False
@@ -566,7 +550,7 @@ Partial Public Class Form1
         End If
 
         If e.KeyCode = Keys.Space And Timer6.Enabled Then
-            tot = CDate(DateTime.Now.AddMinutes(ext))
+            tot = DateTime.Now.AddMinutes(ext)
             ala5 = tot
             snooze5 = "y"
 
@@ -586,11 +570,7 @@ Partial Public Class Form1
             fileWriter.Close()
             my.Close()
 
-            Dim command As String
-            Dim retrunstr As String = String.Empty
-            Dim i As Integer
-            command = "STOP " & sou5
-            i = mciSendString(command, retrunstr, 0, 0)
+            mciSendString("STOP " & sou5, String.Empty, 0, 0)
 
             Timer6.Enabled = False
             Me.atLabel.Visible = False

@@ -63,16 +63,12 @@ Partial Public Class Form1
 
 
         'KILLS ALARM HERE
-        Dim str As String = "STOP " + sou2
-        Dim temp As String = String.Empty
         ' A zero-length return buffer means no reply text is requested from MCI.
-        mciSendString(str, temp, 0, 0)
+        mciSendString("STOP " + sou2, String.Empty, 0, 0)
 
 
         ' CLOSE frees the device so the same sound can be opened again for the next alarm.
-        temp = "CLOSE " + sou2
-        str = String.Empty
-        mciSendString(temp, str, 0, 0)
+        mciSendString("CLOSE " + sou2, String.Empty, 0, 0)
 
         sPicture2.Visible = False
         atLabel.Visible = False
@@ -90,7 +86,7 @@ Partial Public Class Form1
 
                 ' The shown time becomes the next date's text followed by tim4, so the hover label
                 ' reflects the rescheduled day.
-                ala2 = CStr(tim3) & tim4
+                ala2 = tim3 & tim4
                 sou2 = sou2
                 memo2 = memo2
                 lpath2 = lpath2
@@ -371,7 +367,7 @@ Partial Public Class Form1
             Me.BackgroundImage = New Bitmap(fa)
             org = CType(Me.BackgroundImage.Clone(), Bitmap)
             ' The image is stretched to 312 by 456 whatever its own aspect ratio.
-            Me.BackgroundImage = New Bitmap(CType(org, Image), 312, 456)
+            Me.BackgroundImage = New Bitmap(org, 312, 456)
 
         End If
 
@@ -615,14 +611,10 @@ Partial Public Class Form1
     Private Sub aPicture3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles aPicture3.Click
 
         'KILLS ALARM HERE
-        Dim str As String = "STOP " + sou3
-        Dim temp As String = String.Empty
-        mciSendString(str, temp, 0, 0)
+        mciSendString("STOP " + sou3, String.Empty, 0, 0)
 
 
-        temp = "CLOSE " + sou3
-        str = String.Empty
-        mciSendString(temp, str, 0, 0)
+        mciSendString("CLOSE " + sou3, String.Empty, 0, 0)
 
         sPicture3.Visible = False
         atLabel.Visible = False
@@ -640,7 +632,7 @@ Partial Public Class Form1
             If args = DialogResult.Yes Then
 
 
-                ala3 = CStr(tim5) & tim6
+                ala3 = tim5 & tim6
                 sou3 = sou3
                 memo3 = memo3
                 lpath3 = lpath3
