@@ -647,21 +647,21 @@ Partial Public Class Form1
                 atLabel.Visible = False
                 memoLabel.Visible = False
 
-                Dim stream2 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
-                Dim writer2 As New StreamWriter(stream2)
+                Dim stream3 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+                Dim writer3 As New StreamWriter(stream3)
 
-                writer2.WriteLine(ala3)
-                writer2.WriteLine(sou3)
-                writer2.WriteLine(memo3)
-                writer2.WriteLine(lpath3)
-                writer2.WriteLine(snooze3)
-                writer2.WriteLine(reac3)
-                writer2.WriteLine(opt3)
-                writer2.WriteLine(tim5)
-                writer2.WriteLine(tim6)
-                writer2.Flush()
-                writer2.Close()
-                stream2.Close()
+                writer3.WriteLine(ala3)
+                writer3.WriteLine(sou3)
+                writer3.WriteLine(memo3)
+                writer3.WriteLine(lpath3)
+                writer3.WriteLine(snooze3)
+                writer3.WriteLine(reac3)
+                writer3.WriteLine(opt3)
+                writer3.WriteLine(tim5)
+                writer3.WriteLine(tim6)
+                writer3.Flush()
+                writer3.Close()
+                stream3.Close()
                 CheckBox3.Enabled = False
 
 
@@ -683,21 +683,21 @@ Partial Public Class Form1
                 memoLabel.Visible = False
                 starLabel3.Visible = False
 
-                Dim stream2 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
-                Dim writer2 As New StreamWriter(stream2)
+                Dim stream3 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+                Dim writer3 As New StreamWriter(stream3)
 
-                writer2.WriteLine(ala3)
-                writer2.WriteLine(sou3)
-                writer2.WriteLine(memo3)
-                writer2.WriteLine(lpath3)
-                writer2.WriteLine(snooze3)
-                writer2.WriteLine(reac3)
-                writer2.WriteLine(opt3)
-                writer2.WriteLine(tim5)
-                writer2.WriteLine(tim6)
-                writer2.Flush()
-                writer2.Close()
-                stream2.Close()
+                writer3.WriteLine(ala3)
+                writer3.WriteLine(sou3)
+                writer3.WriteLine(memo3)
+                writer3.WriteLine(lpath3)
+                writer3.WriteLine(snooze3)
+                writer3.WriteLine(reac3)
+                writer3.WriteLine(opt3)
+                writer3.WriteLine(tim5)
+                writer3.WriteLine(tim6)
+                writer3.Flush()
+                writer3.Close()
+                stream3.Close()
                 CheckBox3.Enabled = True
 
             End If
@@ -723,21 +723,21 @@ Partial Public Class Form1
             memoLabel.Visible = False
             starLabel3.Visible = False
 
-            Dim stream2 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
-            Dim writer2 As New StreamWriter(stream2)
+            Dim stream3 As New FileStream(Alarm3, FileMode.Create, FileAccess.ReadWrite, FileShare.None)
+            Dim writer3 As New StreamWriter(stream3)
 
-            writer2.WriteLine(ala3)
-            writer2.WriteLine(sou3)
-            writer2.WriteLine(memo3)
-            writer2.WriteLine(lpath3)
-            writer2.WriteLine(snooze3)
-            writer2.WriteLine(reac3)
-            writer2.WriteLine(opt3)
-            writer2.WriteLine(tim5)
-            writer2.WriteLine(tim6)
-            writer2.Flush()
-            writer2.Close()
-            stream2.Close()
+            writer3.WriteLine(ala3)
+            writer3.WriteLine(sou3)
+            writer3.WriteLine(memo3)
+            writer3.WriteLine(lpath3)
+            writer3.WriteLine(snooze3)
+            writer3.WriteLine(reac3)
+            writer3.WriteLine(opt3)
+            writer3.WriteLine(tim5)
+            writer3.WriteLine(tim6)
+            writer3.Flush()
+            writer3.Close()
+            stream3.Close()
             CheckBox3.Enabled = True
         End If
 
